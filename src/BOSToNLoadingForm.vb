@@ -10,6 +10,8 @@ Public Class BOSToNLoadingForm
             ' Stop before closing so no later tick runs drawDerivatives again.
             Timer1.Enabled = False
             showCompletionMessage()
+            ' Mono does not close a disabled form, and the designer disables this one.
+            Me.Enabled = True
             ' The app keeps running because it exits only when its main form, DrawChromosomesForm,
             ' closes.
             Me.Close()

@@ -46,7 +46,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
     End Sub
 
 
-    Public Function DrawChromosomes(ByVal myList As ArrayList, ByVal type As ArrayList) As Bitmap
+    Public Function DrawChromosomes(ByVal myList As ArrayList, ByVal type As ArrayList) As Bitmap Implements CytoBuilderInterface.DrawChromosomes
         ' Only the first entry of type is read. Any other value draws nothing and returns the
         ' bitmap unchanged.
         If (type.Item(0) = "DCALONE") Then
@@ -247,7 +247,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
     End Function
 
 
-    Public Sub DrawCentromeres(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer)
+    Public Sub DrawCentromeres(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawCentromeres
         Dim i As Integer
         Dim j As Integer = 0
         Dim centrometerRect As New Rectangle(xpos, ypos, 4, 4)
@@ -308,7 +308,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Return chr_colorBrush
     End Function
 
-    Public Sub DrawP_Arm(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer)
+    Public Sub DrawP_Arm(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawP_Arm
         Dim i As Integer
         Dim start As Integer = 0
         Dim chr_color As String
@@ -376,7 +376,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Next j
     End Sub
 
-    Public Function DrawQ_Arm(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) As Integer
+    Public Function DrawQ_Arm(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) As Integer Implements CytoBuilderInterface.DrawQ_Arm
         Dim i As Integer
         Dim start As Integer = 0
         Dim chr_color As String
@@ -493,7 +493,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Return (lastStart + (start * 1.5))
     End Function
 
-    Public Sub DrawBandLabels(ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer)
+    Public Sub DrawBandLabels(ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawBandLabels
         Dim font As Font
         Dim drawingFont As Drawing.FontStyle = FontStyle.Bold
         Dim drawingBrush As SolidBrush
@@ -542,7 +542,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Return tmpList
     End Function
 
-    Public Function getCytobands(ByVal filename As String) As ArrayList
+    Public Function getCytobands(ByVal filename As String) As ArrayList Implements CytoBuilderInterface.getCytobands
         ' Each call creates a new reader, and getReader returns Nothing until this has run.
         m_cytobandReader = New CytobandReader
         m_cytobandReader.createReader(filename)

@@ -57,7 +57,7 @@ Public Class DerivativeBuilder
 
     End Sub
 
-    Public Function DrawChromosomes(ByVal myList As ArrayList, ByVal type As ArrayList) As Bitmap
+    Public Function DrawChromosomes(ByVal myList As ArrayList, ByVal type As ArrayList) As Bitmap Implements CytoBuilderInterface.DrawChromosomes
 
         Dim currentDerivative As New ArrayList
         Dim listOfDerivatives As ArrayList = New ArrayList()
@@ -1063,7 +1063,7 @@ Public Class DerivativeBuilder
 
     End Sub
 
-    Public Function getChrColorByStain(ByVal colorStain As String, ByVal chrColor() As Brush) As Brush
+    Public Function getChrColorByStain(ByVal colorStain As String, ByVal chrColor() As Brush) As Brush Implements CytoBuilderInterface.getChrColorByStain
 
         Dim bandColor As Brush = Brushes.Black
         ' chrColor needs at least five entries. gvar shares the gneg colour and stalk shares
@@ -1131,7 +1131,7 @@ Public Class DerivativeBuilder
         Return tempArray
     End Function
 
-    Public Function getCytobands(ByVal filename As String) As ArrayList
+    Public Function getCytobands(ByVal filename As String) As ArrayList Implements CytoBuilderInterface.getCytobands
 
         m_cytobandReader = New CytobandReader()
         m_cytobandReader.createReader(filename)

@@ -86,6 +86,7 @@ Public Class DerivativeChromosomeReader
                 MessageBox.Show("Error:" & m_line, "IO Derivatives.txt Error :: Missing (',') delimiter")
             End If
         Loop
+        reader.Close()
     End Sub
     'Derivative parser
 

@@ -320,7 +320,7 @@ Public Class DrawChromosomesForm
             Exit Sub
         End If
 
-        m_bitmap.Save(m_openfile.FileName)
+        m_bitmap.Save(m_openfile.FileName, Imaging.ImageFormat.Bmp)
     End Sub
 
     Private Sub viewCytobandBTN_Click(sender As Object, e As EventArgs) Handles viewCytobandBTN.Click
@@ -389,8 +389,10 @@ Public Class DrawChromosomesForm
     End Sub
 
     Private Sub resetBTN_Click(sender As Object, e As EventArgs) Handles resetBTN.Click
-
-
+        ' Undoes the zoom: the box takes the drawing's own size again and shows it at 1:1.
+        PictureBox1.SizeMode = PictureBoxSizeMode.Normal
+        PictureBox1.Height = m_bitmap.Height
+        PictureBox1.Width = m_bitmap.Width
     End Sub
 
 End Class
