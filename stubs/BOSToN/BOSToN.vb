@@ -14,7 +14,8 @@ Module BOSToN
         Dim genome As New List(Of String())
         Using reader As New StreamReader(GetType(BOSToN).Assembly.GetManifestResourceStream("genome.csv"))
             Do While reader.Peek <> -1
-                genome.Add(reader.ReadLine().Split(","c))
+                Dim line As String = reader.ReadLine()
+                If Not line.StartsWith("#") Then genome.Add(line.Split(","c))
             Loop
         End Using
 

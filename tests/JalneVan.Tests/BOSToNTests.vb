@@ -18,10 +18,11 @@ Public Class BOSToNTests
         End Try
     End Sub
 
-    ''' <summary>Lets the loading window run its bar to the end, when it draws and closes.</summary>
+    ''' <summary>Lets the loading window run its bar to the end, when it draws and must close.</summary>
     Private Sub WaitForLoading()
         Dim loading = Global.JalneVan.My.MyProject.Forms.BOSToNLoadingForm
         PumpUntil(Function() loading.IsDisposed)
+        Assert.True(loading.IsDisposed)
     End Sub
 
     ''' <summary>Clicks in the drawing window's FASTA box, which opens the Enter FASTA window.</summary>
