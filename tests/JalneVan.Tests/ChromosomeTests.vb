@@ -3,16 +3,17 @@ Imports JalneVan
 
 Public Class ChromosomeTests
 
-    Private Function DrawChromosomes(view As Func(Of DrawChromosomesForm, RadioButton)) As Image
+    ''' <summary>Clicks Draw Chromosomes in the given view of a new drawing window.</summary>
+    Private Function DrawChromosomes(view As Func(Of DrawChromosomesForm, RadioButton)) As DrawChromosomesForm
         Dim window = OpenDrawingWindow()
         view(window).Checked = True
         window.drawChromosomeBTN.PerformClick()
-        Return window.PictureBox1.Image
+        Return window
     End Function
 
     <Fact>
     Public Sub AloneDrawsEachChromosomeInItsOwnColumn()
-        Dim picture = DrawChromosomes(Function(window) window.DC_AloneRdioBTN)
+        Dim picture = DrawChromosomes(Function(window) window.DC_AloneRdioBTN).PictureBox1.Image
         ' Columns 55 px apart from x = 100: chr1 first, chrY the 24th.
         Assert.True(HasBands(picture, 110, "chr1"))
         Assert.True(HasBands(picture, 110 + 22 * 55, "chrX"))
@@ -21,7 +22,7 @@ Public Class ChromosomeTests
 
     <Fact>
     Public Sub HomologousPairsDrawsTwoRowsOfPairs()
-        Dim picture = DrawChromosomes(Function(window) window.DC_HomoRdioBTN)
+        Dim picture = DrawChromosomes(Function(window) window.DC_HomoRdioBTN).PictureBox1.Image
         ' chr1 and its pair open the first row; chr12 opens the second row, 500 px lower.
         Assert.True(HasBands(picture, 110, "chr1"))
         Assert.True(HasBands(picture, 145, "chr1"))
@@ -31,7 +32,7 @@ Public Class ChromosomeTests
 
     <Fact>
     Public Sub FullKaryogramPutsEachPairInItsSlot()
-        Dim picture = DrawChromosomes(Function(window) window.DC_KaryoRdioBTN)
+        Dim picture = DrawChromosomes(Function(window) window.DC_KaryoRdioBTN).PictureBox1.Image
         Assert.True(HasBands(picture, 110, "chr1"))
         Assert.True(HasBands(picture, 150, "chr1"))
         Assert.True(HasBands(picture, 510, "chr22", 700))
@@ -40,8 +41,8 @@ Public Class ChromosomeTests
 
     <Fact>
     Public Sub SaveImageWritesTheDrawingAndClearFormEmptiesThePicture()
-        Dim picture = DrawChromosomes(Function(form) form.DC_AloneRdioBTN)
-        Dim window = Global.JalneVan.My.MyProject.Forms.DrawChromosomesForm
+        Dim window = DrawChromosomes(Function(form) form.DC_AloneRdioBTN)
+        Dim picture = window.PictureBox1.Image
         Dim saved As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".bmp")
         Using answerer As New DialogAnswerer(saved)
             window.saveImgBTN.PerformClick()
@@ -57,8 +58,8 @@ Public Class ChromosomeTests
 
     <Fact>
     Public Sub ZoomGrowsAndShrinksThePictureAndResetUndoesIt()
-        Dim picture = DrawChromosomes(Function(form) form.DC_AloneRdioBTN)
-        Dim window = Global.JalneVan.My.MyProject.Forms.DrawChromosomesForm
+        Dim window = DrawChromosomes(Function(form) form.DC_AloneRdioBTN)
+        Dim picture = window.PictureBox1.Image
         Dim box = window.PictureBox1
         Assert.Equal(picture.Size, box.Size)
         window.zoom_inBTN.PerformClick()

@@ -3,10 +3,14 @@ Imports JalneVan
 
 Public Class CytobandTests
 
+    ''' <summary>Clicks View Cytobands in a new drawing window.</summary>
+    Private Function OpenCytobandsWindow() As CytobandsForm
+        OpenDrawingWindow().viewCytobandBTN.PerformClick()
+        Return Global.JalneVan.My.MyProject.Forms.CytobandsForm
+    End Function
+
     Private Function DisplayCytobands(build As Func(Of CytobandsForm, RadioButton)) As String()
-        Dim window = OpenDrawingWindow()
-        window.viewCytobandBTN.PerformClick()
-        Dim bands = Global.JalneVan.My.MyProject.Forms.CytobandsForm
+        Dim bands = OpenCytobandsWindow()
         build(bands).Checked = True
         bands.DisplayBandsBTN.PerformClick()
         Return bands.cytobandsTxtBox.Lines.Where(Function(line) line <> "").ToArray()
@@ -79,9 +83,7 @@ Public Class CytobandTests
         Dim chosen As String = Path.Combine(Environment.CurrentDirectory, "cytobands_test.csv")
         File.WriteAllText(chosen, "chr21,0,2800000,p13,gvar" & vbLf & "chr21,2800000,6800000,p12,stalk" & vbLf)
         Try
-            Dim window = OpenDrawingWindow()
-            window.viewCytobandBTN.PerformClick()
-            Dim bands = Global.JalneVan.My.MyProject.Forms.CytobandsForm
+            Dim bands = OpenCytobandsWindow()
             bands.LoadFileRdioBTN.Checked = True
             Using answerer As New DialogAnswerer(chosen)
                 bands.selectCytobandsBTN.PerformClick()

@@ -10,10 +10,10 @@ Public Class DerivativeTests
             window.NGNC_TxtBox.Text = ngnc
         End If
         view.Checked = True
-        Dim answerer As New DialogAnswerer
-        window.drawDerivativeBTN.PerformClick()
-        answerer.Dispose()
-        Return answerer
+        Using answerer As New DialogAnswerer
+            window.drawDerivativeBTN.PerformClick()
+            Return answerer
+        End Using
     End Function
 
     <Fact>
