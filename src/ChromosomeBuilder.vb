@@ -5,9 +5,9 @@ Imports System.Drawing.Color
 Imports System.Drawing.Drawing2D
 
 ''' <summary>
-''' Draws every chromosome onto one 1455 by 1455 bitmap owned by this instance. Position and scale
-''' are fields that the drawing routines change, so a second call on the same instance starts where
-''' the last one stopped and draws over the same bitmap.
+''' Draws every chromosome onto one 1455 by 1455 bitmap owned by this instance. The position is a
+''' field that the drawing routines change, so a second call on the same instance starts where the
+''' last one stopped and draws over the same bitmap.
 ''' </summary>
 Public Class ChromosomeBuilder : Implements CytoBuilderInterface
 
@@ -83,8 +83,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
     Public Sub drawChromosomes_Homologous(ByVal mylist As ArrayList)
         m_chrNameArray = getChrNames(mylist)
         Dim ypos_q_tmp As Integer = 0
-        ' m_scale grows by 2 on every call, so bands get shorter each time this runs on the same
-        ' instance.
+        ' Homologous bands come out shorter: the scale grows by 2 here and is put back at the end.
         m_scale = m_scale + 2
         Dim xpos_tmp As Integer = m_xpos
 
@@ -120,6 +119,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
             End If
 
         Next i
+        m_scale = m_scale - 2
     End Sub
 
 
@@ -129,8 +129,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Dim ypos_q As Integer = 0
         Dim karyoXYPos As New ArrayList
         chrName = ""
-        ' m_scale grows by 6 on every call, so repeated karyograms on one instance get shorter
-        ' bands.
+        ' Karyogram bands come out shorter: the scale grows by 6 here and is put back at the end.
         m_scale = m_scale + 6
         For i As Integer = 0 To m_chrNameArray.Count - 1
             chrName = m_chrNameArray.Item(i)
@@ -160,6 +159,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
             End If
 
         Next i
+        m_scale = m_scale - 6
     End Sub
 
     ''' <summary>
@@ -282,6 +282,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                 j = difference - 1
             End If
         Next i
+        centrometerBrush.Dispose()
     End Sub
 
     Private Function getChrColorByStain(ByVal colorStain As String, ByVal chrColor() As Brush) As Brush Implements CytoBuilderInterface.getChrColorByStain
@@ -374,6 +375,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                 End If
             End If
         Next j
+        CentromereBrush.Dispose()
     End Sub
 
     Public Function DrawQ_Arm(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) As Integer Implements CytoBuilderInterface.DrawQ_Arm
@@ -490,6 +492,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         ' The label goes at the top of the last q band plus one and a half times its height.
         ' Example: top 400 and height 10 give 415. With no q bands for the chromosome, lastStart
         ' and start stay 0, so this returns 0.
+        CentromereBrush.Dispose()
         Return (lastStart + (start * 1.5))
     End Function
 
@@ -498,10 +501,12 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Dim drawingFont As Drawing.FontStyle = FontStyle.Bold
         Dim drawingBrush As SolidBrush
         drawingBrush = New SolidBrush(Color.Black)
-        font = New Font(New FontFamily("Arial"), 10, drawingFont)
+        font = New Font("Arial", 10, drawingFont)
         ' The 50 by 20 box is fixed, so longer names run past it.
         m_g.FillRectangle(Brushes.SkyBlue, xpos, ypos, 50, 20)
         m_g.DrawString(chr, font, drawingBrush, xpos, ypos)
+        font.Dispose()
+        drawingBrush.Dispose()
     End Sub
 
     Public Function getChrNames(ByVal myList As ArrayList) As ArrayList

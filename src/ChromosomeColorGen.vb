@@ -241,7 +241,7 @@ Public Class ChromosomeColorGen
         ElseIf chrName = "chr10" Then
             For count As Integer = 0 To 4
                 If (count = 0) Then
-                    m_color = New SolidBrush(Color.FromArgb(255, 204, 204))
+                    m_color = New SolidBrush(Color.FromArgb(255, 204, 255))
                     m_colorsAry(0) = m_color
                 ElseIf (count = 1) Then
                     m_color = New SolidBrush(Color.FromArgb(255, 153, 255))

@@ -22,18 +22,19 @@ Public Class CytobandReader
     End Property
 
     Public Sub createReader(ByRef filename As String)
-        Dim reader As New IO.StreamReader(filename)
+        Using reader As New IO.StreamReader(filename)
 
-        ' Every line, including the first, is parsed as a band; a line with fewer than five
-        ' fields or non-numeric positions throws and leaves the reader open.
-        Do While reader.Peek <> -1
-            m_line = reader.ReadLine
-            token = m_line.Split(","c)
-            ' Field order is chromosome, start, end, band name, stain.
-            m_band = New Cytoband(token(0), CInt(token(1)), CInt(token(2)), token(3), token(4))
-            m_CytobandsArray.Add(m_band)
-        Loop
-        reader.Close()
+            ' Every line, including the first, is parsed as a band; a line with fewer than five
+            ' fields or non-numeric positions throws, and the reader is closed on the way out.
+            Do While reader.Peek <> -1
+                m_line = reader.ReadLine
+                token = m_line.Split(","c)
+                ' Field order is chromosome, start, end, band name, stain.
+                m_band = New Cytoband(token(0), CInt(token(1)), CInt(token(2)), token(3), token(4))
+                m_CytobandsArray.Add(m_band)
+            Loop
+            reader.Close()
+        End Using
     End Sub
 
     Public Function getCytobandsArray() As ArrayList
@@ -69,13 +70,16 @@ Public Class CytobandReader
                         Continue For
                     ElseIf StartPos1 > StartPos2 And StartPos1 <> StartPos2 Then
 
-                        MessageBox.Show("Must swap Chromosomes " + id1.ToString + "with  ID2:" + id2.ToString, "else statement Chromosome Notification")
+                        Debug.WriteLine("Must swap Chromosomes " + id1.ToString + "with  ID2:" + id2.ToString, "else statement Chromosome Notification")
 
                         ' A copy of element i is taken before slot i is overwritten, so slot j
                         ' receives i's old values.
                         temp = New Cytoband(m_CytobandsArray(i).getName, m_CytobandsArray(i).getStartPos, m_CytobandsArray(i).getEndPos, m_CytobandsArray(i).getIdentity, m_CytobandsArray(i).getColor)
                         m_CytobandsArray(i) = m_CytobandsArray(j)
                         m_CytobandsArray(j) = temp
+                        ' Slot i now holds the smaller start, which the rest of j compares with.
+                        StartPos1 = StartPos2
+                        id1 = id2
                     End If
                 End If
             Next
@@ -98,7 +102,7 @@ Public Class CytobandReader
             ' The ordering key is start plus end, e.g. start 100, end 300 gives 400.
             StartPos1 = CType(m_CytobandsArray(i).getStartPos + m_CytobandsArray(i).getEndPos, Integer)
             id1 = CType(m_CytobandsArray(i).getIdentity, String)
-            For j As Integer = 1 To m_CytobandsArray.Count - 1
+            For j As Integer = i To m_CytobandsArray.Count - 1
                 name2 = CType(m_CytobandsArray(j).getName, String)
                 StartPos2 = CType(m_CytobandsArray(j).getStartPos + m_CytobandsArray(j).getEndPos, Integer)
                 id2 = CType(m_CytobandsArray(j).getIdentity, String)
@@ -111,10 +115,12 @@ Public Class CytobandReader
                             temp = New Cytoband(m_CytobandsArray(i).getName, m_CytobandsArray(i).getStartPos, m_CytobandsArray(i).getEndPos, m_CytobandsArray(i).getIdentity, m_CytobandsArray(i).getColor)
                             m_CytobandsArray(i) = m_CytobandsArray(j)
                             m_CytobandsArray(j) = temp
+                            StartPos1 = StartPos2
+                            id1 = id2
                         End If
                     End If
                 Else
-                    MessageBox.Show("Cannot swap these because their different chromosomes", "If Logic")
+                    Debug.WriteLine("Cannot swap these because their different chromosomes", "If Logic")
                 End If
             Next
         Next

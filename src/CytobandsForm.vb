@@ -57,9 +57,8 @@ Public Class CytobandsForm
     End Sub
 
     Private Sub OpenFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        ' Only the file name is kept and the folder the user browsed to is dropped, so
-        ' createReader receives a bare name.
-        m_cytobandFileName = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
+        ' The full path is kept, so createReader finds the file in the folder the user browsed to.
+        m_cytobandFileName = OpenFileDialog1.FileName
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click

@@ -65,7 +65,9 @@ Public Class DerivativeBuilder
 
         ' type(0) picks the layout, type(1) the input source, and type(2) holds the file name or
         ' the typed string. For ERROR_UI or an unknown source DerChr stays empty, and the chosen
-        ' layout still runs.
+        ' layout still runs. The names are gathered anew with each band list, so a second call
+        ' pairs them with the same derivatives.
+        m_derivativeNames.Clear()
         If type(1) = "FILEIO_NGNC" Then
             m_derFileName = type(2)
             DerChr = createDerivativesList_FILEIO(myList, m_derFileName)
@@ -278,6 +280,8 @@ Public Class DerivativeBuilder
         ' begin_ypos holds the y after the last q band, so adding one more band height places the
         ' label below the chromosome. With no q bands it starts from the field m_ypos, not from
         ' the ypos argument.
+        bandGradient.Dispose()
+        linearGradientBrush_acen.Dispose()
         Return begin_ypos + difference
     End Function
 
@@ -319,6 +323,7 @@ Public Class DerivativeBuilder
             i5 = i5 + 1
 
         End While
+        linearGradientBrush_acen.Dispose()
 
     End Sub
 
@@ -389,6 +394,7 @@ Public Class DerivativeBuilder
             End If
             i3 = i3 - 1
         End While
+        bandGradient.Dispose()
 
     End Sub
 
@@ -499,6 +505,7 @@ Public Class DerivativeBuilder
             End If
             i3 = i3 + 1
         End While
+        bandGradient.Dispose()
         ' The label goes one and a half band heights below the last drawn band. Example: end_ypos
         ' 400 with difference 8 gives 412.
         Return end_ypos + (difference * 1.5)
@@ -514,8 +521,7 @@ Public Class DerivativeBuilder
         Dim tempLengthArray As ArrayList = New ArrayList
 
         Dim end_ypos As Integer = 0
-        ' m_scale is a field, so this adds 6 every time the method runs on the same builder.
-        ' Karyogram bands come out smaller, and a repeated call shrinks them again.
+        ' Karyogram bands come out smaller: the scale grows by 6 here and is put back at the end.
         m_scale = m_scale + 6
 
         Dim currentChr As String = ""
@@ -594,6 +600,7 @@ Public Class DerivativeBuilder
             End If
             i = i + 1
         End While
+        m_scale = m_scale - 6
     End Sub
 
 
@@ -1090,10 +1097,12 @@ Public Class DerivativeBuilder
     Public Sub DrawBandLabels(ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawBandLabels
         Dim labelStyle As FontStyle = FontStyle.Bold
         Dim labelBrush As SolidBrush = New System.Drawing.SolidBrush(Color.Black)
-        Dim labelFont As New Font(New FontFamily("Arial"), 10, labelStyle)
+        Dim labelFont As New Font("Arial", 10, labelStyle)
         ' Labels sit on a 45x20 sky-blue box with their top-left corner at the given point.
         m_g.FillRectangle(Brushes.SkyBlue, xpos, ypos, 45, 20)
         m_g.DrawString(chr, labelFont, labelBrush, xpos, ypos)
+        labelFont.Dispose()
+        labelBrush.Dispose()
     End Sub
 
     Public Function getChrNames(ByVal myList As ArrayList) As ArrayList
@@ -1357,6 +1366,8 @@ Public Class DerivativeBuilder
             ' height.
             begin_ypos = ypos + difference
         Next
+        bandGradient.Dispose()
+        linearGradientBrush_acen.Dispose()
         Return begin_ypos
 
     End Function

@@ -54,39 +54,40 @@ Public Class DerivativeChromosomeReader
     Public Sub gatherDerivatives_FILEIO(filename As String)
         Dim path As String = "derivatives.txt"
 
-        Dim reader As New System.IO.StreamReader(filename)
-        Dim rowSplit() As Char = New Char() {","c}
-        'CATCH - EMPTY FILE
-        If reader.Peek() = -1 Then
-            MessageBox.Show("Derivatives Text File is empty. Cannot Gather Derivatives", "IO Derivatives.txt Error")
-        End If
-
-        ' An empty file gets its message and this loop never runs. Each line is handled exactly
-        ' like user input.
-        Do While reader.Peek <> -1
-            m_line = reader.ReadLine()
-            If m_line.Contains(rowSplit) Then   'CATCH - MISSING delimiters
-                'comma split based on the no. of derivative chromosomes
-
-                m_token = m_line.Split(rowSplit)  'no. of derivatives in derivativeChromosome input
-                For i As Integer = 0 To m_token.Count - 1
-                    'CATCH - WRONG NO. OF COMMAS
-                    If m_token.Count = 2 Then
-                        m_derivative = round1Parse(m_token(i))
-                        m_derivative = round2Parse(m_derivative)
-                        m_AllDerivatives.Add(m_derivative)
-                    Else
-                        MessageBox.Show("Error in parsing individual derivatives", "IO Derivatives.txt Error")
-                        MessageBox.Show("Cannot draw: " & m_line, "IO Derivatives.txt Error :: Wrong Number of (',')")
-                    End If
-                Next
-
-            ElseIf m_line.Contains(rowSplit) = False Then
-                MessageBox.Show("Missing ',' delimiter in the Derivatives.txt File", "IO Derivatives.txt Error")
-                MessageBox.Show("Error:" & m_line, "IO Derivatives.txt Error :: Missing (',') delimiter")
+        Using reader As New System.IO.StreamReader(filename)
+            Dim rowSplit() As Char = New Char() {","c}
+            'CATCH - EMPTY FILE
+            If reader.Peek() = -1 Then
+                MessageBox.Show("Derivatives Text File is empty. Cannot Gather Derivatives", "IO Derivatives.txt Error")
             End If
-        Loop
-        reader.Close()
+
+            ' An empty file gets its message and this loop never runs. Each line is handled exactly
+            ' like user input.
+            Do While reader.Peek <> -1
+                m_line = reader.ReadLine()
+                If m_line.Contains(rowSplit) Then   'CATCH - MISSING delimiters
+                    'comma split based on the no. of derivative chromosomes
+
+                    m_token = m_line.Split(rowSplit)  'no. of derivatives in derivativeChromosome input
+                    For i As Integer = 0 To m_token.Count - 1
+                        'CATCH - WRONG NO. OF COMMAS
+                        If m_token.Count = 2 Then
+                            m_derivative = round1Parse(m_token(i))
+                            m_derivative = round2Parse(m_derivative)
+                            m_AllDerivatives.Add(m_derivative)
+                        Else
+                            MessageBox.Show("Error in parsing individual derivatives", "IO Derivatives.txt Error")
+                            MessageBox.Show("Cannot draw: " & m_line, "IO Derivatives.txt Error :: Wrong Number of (',')")
+                        End If
+                    Next
+
+                ElseIf m_line.Contains(rowSplit) = False Then
+                    MessageBox.Show("Missing ',' delimiter in the Derivatives.txt File", "IO Derivatives.txt Error")
+                    MessageBox.Show("Error:" & m_line, "IO Derivatives.txt Error :: Missing (',') delimiter")
+                End If
+            Loop
+            reader.Close()
+        End Using
     End Sub
     'Derivative parser
 
@@ -273,12 +274,10 @@ Public Class DerivativeChromosomeReader
         strand1Hash.Add(cPiece1)
         strand1Hash.Add(cPiece2)
         strand1Hash.Add(cPiece3)
-        ' This blocks until a console line is read.
-        Console.ReadLine()
 
-        ' piece2 needs at least 2 characters, which means at least two "->" in the entry, or
-        ' Substring throws.
-        piece2 = piece2.Substring(2)
+        ' piece2 has at least 2 characters only when the entry has two "->". With one arrow or
+        ' none it is empty and stays so.
+        If piece2.Length > 1 Then piece2 = piece2.Substring(2)
         '==>So on Piece2 and remove the ->
         Dim sigProcess() As Char = piece2.ToArray
         For t As Integer = 0 To sigProcess.Count - 1

@@ -218,6 +218,7 @@ Public Class DrawChromosomesForm
 
 
         End If
+        FASTAsr.Close()
 
 
     End Sub
@@ -311,6 +312,8 @@ Public Class DrawChromosomesForm
     End Sub
 
     Private Sub saveImgBTN_Click(sender As Object, e As EventArgs) Handles saveImgBTN.Click
+        ' Before any drawing there is no image to save.
+        If m_bitmap Is Nothing Then Exit Sub
         ' The name is cleared first so a cancelled dialog leaves "" and the save is skipped.
         m_openfile.FileName = Nothing
         m_openfile.Filter = "Bitmap file's |*.bmp"
@@ -363,9 +366,9 @@ Public Class DrawChromosomesForm
     End Sub
 
     Private Sub OpenFileDialogCytobands_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialogCytobands.FileOk
-        ' Only the bare file name is kept. The folder picked in the dialog is dropped before the
-        ' name reaches getCytobands.
-        m_cytobandFileName = System.IO.Path.GetFileName(OpenFileDialogCytobands.FileName)
+        ' The full path is kept, so getCytobands reads the file from the folder picked in the
+        ' dialog.
+        m_cytobandFileName = OpenFileDialogCytobands.FileName
 
 
     End Sub
@@ -389,7 +392,9 @@ Public Class DrawChromosomesForm
     End Sub
 
     Private Sub resetBTN_Click(sender As Object, e As EventArgs) Handles resetBTN.Click
-        ' Undoes the zoom: the box takes the drawing's own size again and shows it at 1:1.
+        ' Undoes the zoom: the box takes the drawing's own size again and shows it at 1:1. Before
+        ' any drawing there is nothing to reset.
+        If m_bitmap Is Nothing Then Exit Sub
         PictureBox1.SizeMode = PictureBoxSizeMode.Normal
         PictureBox1.Height = m_bitmap.Height
         PictureBox1.Width = m_bitmap.Width

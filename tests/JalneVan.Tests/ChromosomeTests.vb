@@ -41,9 +41,13 @@ Public Class ChromosomeTests
 
     <Fact>
     Public Sub SaveImageWritesTheDrawingAndClearFormEmptiesThePicture()
+        Dim saved As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".bmp")
+        Using answerer As New DialogAnswerer(saved)
+            OpenDrawingWindow().saveImgBTN.PerformClick()
+        End Using
+        Assert.False(File.Exists(saved))
         Dim window = DrawChromosomes(Function(form) form.DC_AloneRdioBTN)
         Dim picture = window.PictureBox1.Image
-        Dim saved As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".bmp")
         Using answerer As New DialogAnswerer(saved)
             window.saveImgBTN.PerformClick()
         End Using
@@ -58,6 +62,7 @@ Public Class ChromosomeTests
 
     <Fact>
     Public Sub ZoomGrowsAndShrinksThePictureAndResetUndoesIt()
+        OpenDrawingWindow().resetBTN.PerformClick()
         Dim window = DrawChromosomes(Function(form) form.DC_AloneRdioBTN)
         Dim picture = window.PictureBox1.Image
         Dim box = window.PictureBox1

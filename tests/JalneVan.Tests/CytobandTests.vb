@@ -79,20 +79,33 @@ Public Class CytobandTests
     End Sub
 
     <Fact>
-    Public Sub LoadFileListsTheCsvChosenInTheProgramsFolder()
-        Dim chosen As String = Path.Combine(Environment.CurrentDirectory, "cytobands_test.csv")
-        File.WriteAllText(chosen, "chr21,0,2800000,p13,gvar" & vbLf & "chr21,2800000,6800000,p12,stalk" & vbLf)
-        Try
-            Dim bands = OpenCytobandsWindow()
-            bands.LoadFileRdioBTN.Checked = True
-            Using answerer As New DialogAnswerer(chosen)
-                bands.selectCytobandsBTN.PerformClick()
-            End Using
-            bands.DisplayBandsBTN.PerformClick()
-            Assert.Equal({"chr21 0 2800000 p13 gvar ", "chr21 2800000 6800000 p12 stalk "}, bands.cytobandsTxtBox.Lines.Where(Function(line) line <> "").ToArray())
-        Finally
-            File.Delete(chosen)
-        End Try
+    Public Sub LoadFileListsTheCsvChosenInAnotherFolder()
+        Dim chosen As String = TempFile("chr21,0,2800000,p13,gvar" & vbLf & "chr21,2800000,6800000,p12,stalk" & vbLf, ".csv")
+        Dim bands = OpenCytobandsWindow()
+        bands.LoadFileRdioBTN.Checked = True
+        Using answerer As New DialogAnswerer(chosen)
+            bands.selectCytobandsBTN.PerformClick()
+        End Using
+        bands.DisplayBandsBTN.PerformClick()
+        Assert.Equal({"chr21 0 2800000 p13 gvar ", "chr21 2800000 6800000 p12 stalk "}, bands.cytobandsTxtBox.Lines.Where(Function(line) line <> "").ToArray())
+    End Sub
+
+    ''' <summary>Runs a sort of the reader over the given bands and returns their names and ids in their new order.</summary>
+    Private Function Sorted(sort As Action(Of CytobandReader), bands As String) As String()
+        Dim reader As New CytobandReader
+        reader.createReader(TempFile(bands))
+        Using answerer As New DialogAnswerer
+            sort(reader)
+            Assert.Empty(answerer.Messages)
+        End Using
+        Return reader.getCytobandsArray().Cast(Of Cytoband)().Select(Function(band) band.getName() & band.getIdentity()).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SortOrdersEachChromosomeByStartWithoutAsking()
+        Dim bands = "chr1,300,400,q21,gneg" & vbLf & "chr1,100,200,q11,gneg" & vbLf & "chr1,200,300,q12,gneg" & vbLf & "chr2,0,100,p11,gneg" & vbLf
+        Assert.Equal({"chr1q11", "chr1q12", "chr1q21", "chr2p11"}, Sorted(Sub(reader) reader.sortCytobandArray(), bands))
+        Assert.Equal({"chr1q11", "chr1q12", "chr1q21", "chr2p11"}, Sorted(Sub(reader) reader.InDepthSort(), bands))
     End Sub
 
 End Class

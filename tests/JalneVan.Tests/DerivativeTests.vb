@@ -99,13 +99,32 @@ Public Class DerivativeTests
         Assert.NotNull(window.PictureBox1.Image)
     End Sub
 
+    Private Function Parse(ngnc As String) As String()()
+        Dim reader As New DerivativeChromosomeReader
+        reader.gatherDerivatives_USERINPUT(ngnc)
+        Return reader.getDerivatives().Cast(Of ArrayList)().Select(Function(derivative) derivative.Cast(Of ArrayList)().Select(Function(part) String.Join(" ", part.ToArray())).ToArray()).ToArray()
+    End Function
+
     <Fact>
     Public Sub ReaderParsesEachDerivativeIntoItsThreeParts()
-        Dim reader As New DerivativeChromosomeReader
-        reader.gatherDerivatives_USERINPUT(Example)
-        Dim parts = reader.getDerivatives().Cast(Of ArrayList)().Select(Function(derivative) derivative.Cast(Of ArrayList)().Select(Function(part) String.Join(" ", part.ToArray())).ToArray()).ToArray()
+        Dim parts = Parse(Example)
         Assert.Equal({"seq[GRCh37] 11 19pter", "19p13.2 (803012{6}) 11p11.2 (4596506{9})", "11qter)"}, parts(0))
         Assert.Equal({"seq[GRCh37] 19 11pter", "11p11.2 (45965064) 19p13.2 (8030133)", "19qter)"}, parts(1))
+        ' One arrow leaves the middle part empty, and the next derivative is still read.
+        parts = Parse("der(11)(11pter->11qter)," & Example.Split(","c)(1))
+        Assert.Equal({"seq[GRCh37] 11 11pter", "", "11qter)"}, parts(0))
+        Assert.Equal({"seq[GRCh37] 19 11pter", "11p11.2 (45965064) 19p13.2 (8030133)", "19qter)"}, parts(1))
+    End Sub
+
+    <Fact>
+    Public Sub DrawingTwiceWithOneBuilderKeepsEachNameWithItsDerivative()
+        Dim builder As New DerivativeBuilder(Nothing, 100, 360, 30, 4)
+        Dim type As New ArrayList From {"DerivativeAlone", "USERINPUT", Example}
+        builder.DrawChromosomes(Bands19, type)
+        ' The reader keeps the first call's derivatives, so the second draws them again after its own.
+        Dim picture = builder.DrawChromosomes(Bands19, type)
+        Assert.True(Joins(picture, 510, "chr19", "chr11"))
+        Assert.True(Joins(picture, 610, "chr11", "chr19"))
     End Sub
 
     <Fact>
