@@ -86,7 +86,6 @@ Public Class DerivativeChromosomeReader
                     MessageBox.Show("Error:" & m_line, "IO Derivatives.txt Error :: Missing (',') delimiter")
                 End If
             Loop
-            reader.Close()
         End Using
     End Sub
     'Derivative parser
