@@ -249,10 +249,8 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
 
     Public Sub DrawCentromeres(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawCentromeres
         Dim i As Integer
-        Dim j As Integer = 0
         Dim centrometerRect As New Rectangle(xpos, ypos, 4, 4)
         Dim centrometerBrush As New LinearGradientBrush(centrometerRect, White, Red, 45F)
-        Dim difference As Integer = 0
 
         For i = 0 To myList.Count - 1
             ' trace the p and q arm centromeres
@@ -278,8 +276,6 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     m_g.FillPolygon(centrometerBrush, curvePoints)
 
                 End If
-
-                j = difference - 1
             End If
         Next i
         centrometerBrush.Dispose()
@@ -315,10 +311,6 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Dim chr_color As String
         Dim chr_colorBrush As Brush = Brushes.Black
 
-        Dim CentromereRect As New Rectangle(xpos, ypos, 5, 10)
-        Dim CentromereBrush As New LinearGradientBrush(CentromereRect, White, Gray, 45F)
-
-        Dim genLoc As Integer = 0
         Dim arrCount As Integer = 0
         ' The lowest p band ends one pixel above the given ypos.
         ypos = ypos - 1
@@ -375,7 +367,6 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                 End If
             End If
         Next j
-        CentromereBrush.Dispose()
     End Sub
 
     Public Function DrawQ_Arm(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) As Integer Implements CytoBuilderInterface.DrawQ_Arm
@@ -386,8 +377,6 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Dim arms As Integer = 0
         Dim lastStart As Integer = 0
         Dim arrCount As Integer = 0
-        Dim CentromereRect As New Rectangle(xpos, ypos, 5, 10)
-        Dim CentromereBrush As New LinearGradientBrush(CentromereRect, White, Gray, 45F)
 
         ' Setting j to 0 ends the loop after this pass, so arrCount is the last record of chr, and
         ' that band gets the rounded bottom end.
@@ -492,7 +481,6 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         ' The label goes at the top of the last q band plus one and a half times its height.
         ' Example: top 400 and height 10 give 415. With no q bands for the chromosome, lastStart
         ' and start stay 0, so this returns 0.
-        CentromereBrush.Dispose()
         Return (lastStart + (start * 1.5))
     End Function
 

@@ -48,8 +48,6 @@ Public Class CytobandReader
         Dim name2 As String = ""
         Dim StartPos2 As Integer = 0
         Dim id2 As String = ""
-        Dim color1 As String = ""
-        Dim color2 As String = ""
         Dim temp As Cytoband
 
         ' Only bands on the same chromosome are compared, and equal start positions are never
@@ -93,8 +91,6 @@ Public Class CytobandReader
         Dim name2 As String = ""
         Dim StartPos2 As Integer = 0
         Dim id2 As String = ""
-        Dim color1 As String = ""
-        Dim color2 As String = ""
         Dim temp As Cytoband
 
         For i As Integer = 0 To m_CytobandsArray.Count - 1

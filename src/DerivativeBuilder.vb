@@ -59,8 +59,6 @@ Public Class DerivativeBuilder
 
     Public Function DrawChromosomes(ByVal myList As ArrayList, ByVal type As ArrayList) As Bitmap Implements CytoBuilderInterface.DrawChromosomes
 
-        Dim currentDerivative As New ArrayList
-        Dim listOfDerivatives As ArrayList = New ArrayList()
         Dim DerChr As New ArrayList
 
         ' type(0) picks the layout, type(1) the input source, and type(2) holds the file name or
@@ -98,8 +96,6 @@ Public Class DerivativeBuilder
         Dim difference As Integer = 0
         Dim bandColor As Brush = Brushes.Black
         Dim colorStain As String = ""
-        Dim bandRectangle As New Rectangle(xpos, ypos, 5, 10)
-        Dim bandGradient As New Drawing2D.LinearGradientBrush(bandRectangle, Color.White, Color.Gray, 45.0F)
         Dim rectangle_acen As New Rectangle(xpos, ypos, 4, 4)
         Dim linearGradientBrush_acen As New Drawing2D.LinearGradientBrush(rectangle_acen, Color.White, Color.Red, 45.0F)
 
@@ -280,14 +276,12 @@ Public Class DerivativeBuilder
         ' begin_ypos holds the y after the last q band, so adding one more band height places the
         ' label below the chromosome. With no q bands it starts from the field m_ypos, not from
         ' the ypos argument.
-        bandGradient.Dispose()
         linearGradientBrush_acen.Dispose()
         Return begin_ypos + difference
     End Function
 
     Public Sub DrawCentromeres(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawCentromeres
 
-        Dim index_acen As Integer = 0
         Dim rectangle_acen As New Rectangle(xpos, ypos, 4, 4)
         'draw centromere
         Dim linearGradientBrush_acen As New Drawing2D.LinearGradientBrush(rectangle_acen, Color.White, Color.Red, 45.0F)
@@ -317,7 +311,6 @@ Public Class DerivativeBuilder
 
                 End If
 
-                index_acen = i5 - 1
 
             End If
             i5 = i5 + 1
@@ -333,9 +326,6 @@ Public Class DerivativeBuilder
         Dim difference As Integer = 0
         Dim bandColor As Brush = Brushes.Black
         Dim colorStain As String
-        Dim bandRectangle As New Rectangle(xpos, ypos, 5, 10)
-        Dim bandGradient As New Drawing2D.LinearGradientBrush(bandRectangle, Color.White, Color.Gray, 45.0F)
-        Dim cenIndex As Integer = 0
 
         ' Lifts the p arm one pixel relative to the y that DrawCentromeres uses for the p
         ' triangle.
@@ -394,7 +384,6 @@ Public Class DerivativeBuilder
             End If
             i3 = i3 - 1
         End While
-        bandGradient.Dispose()
 
     End Sub
 
@@ -403,8 +392,6 @@ Public Class DerivativeBuilder
         Dim difference As Integer = 0
         Dim bandColor As Brush = Brushes.Black
         Dim colorStain As String
-        Dim bandRectangle As New Rectangle(xpos, ypos, 5, 10)
-        Dim bandGradient As New Drawing2D.LinearGradientBrush(bandRectangle, Color.White, Color.Gray, 45.0F)
         Dim cenIndex As Integer = 0
         Dim countCen As Integer = 0
         Dim end_ypos As Integer = 0
@@ -505,7 +492,6 @@ Public Class DerivativeBuilder
             End If
             i3 = i3 + 1
         End While
-        bandGradient.Dispose()
         ' The label goes one and a half band heights below the last drawn band. Example: end_ypos
         ' 400 with difference 8 gives 412.
         Return end_ypos + (difference * 1.5)
@@ -515,10 +501,7 @@ Public Class DerivativeBuilder
 
     Public Sub drawDer_with_Karyogram(ByVal listOfDerivatives As ArrayList, ByVal myList As ArrayList)
 
-        Dim newArray As New ArrayList()
         Dim bool_NotFound1 As Boolean = False
-        Dim bool_NotYFound As Boolean = True
-        Dim tempLengthArray As ArrayList = New ArrayList
 
         Dim end_ypos As Integer = 0
         ' Karyogram bands come out smaller: the scale grows by 6 here and is put back at the end.
@@ -606,17 +589,11 @@ Public Class DerivativeBuilder
 
     Private Sub drawDer_Alone(ByVal listOfDerivatives As ArrayList, ByVal myList As ArrayList)
 
-        Dim newArray As ArrayList = New ArrayList()
-        Dim markHomologous_ChrColor As ArrayList = New ArrayList()
         Dim end_ypos As Integer = 0
         Dim currentDer As String
-        Dim countCount As Integer
 
-        Dim count_invalid As ArrayList
 
         currentDer = ""
-        countCount = 0
-        count_invalid = New ArrayList
 
         Dim j As Integer = 0
         While j <= m_derivativeNames.Count - 1
@@ -633,8 +610,6 @@ Public Class DerivativeBuilder
 
     Private Sub drawDer_with_Homologous(ByVal listOfDerivatives As ArrayList, ByVal myList As ArrayList)
 
-        Dim newArray As ArrayList = New ArrayList()
-        Dim markHomologous_ChrColor As ArrayList = New ArrayList()
         Dim end_ypos As Integer = 0
         Dim currentDer As String = ""
 
@@ -667,9 +642,9 @@ Public Class DerivativeBuilder
 
     Public Function createDerivativesList_FILEIO(ByVal mylist As ArrayList, ByVal filename As String) As ArrayList
 
-        Dim derivative As ArrayList = New ArrayList()
+        Dim derivative As ArrayList
         Dim listOfDerivatives As ArrayList = New ArrayList()
-        Dim listOfDerivCytobands As ArrayList = New ArrayList
+        Dim listOfDerivCytobands As ArrayList
 
         m_derivativeChrReader.gatherDerivatives_FILEIO(filename)
 
@@ -688,9 +663,9 @@ Public Class DerivativeBuilder
 
     Public Function createDerivativesList_USERINPUT(ByVal mylist As ArrayList, ByVal derivativeString As String) As ArrayList
 
-        Dim derivative As ArrayList = New ArrayList()
+        Dim derivative As ArrayList
         Dim listOfDerivatives As ArrayList = New ArrayList()
-        Dim listOfDerivCytobands As ArrayList = New ArrayList
+        Dim listOfDerivCytobands As ArrayList
 
         m_derivativeChrReader.gatherDerivatives_USERINPUT(derivativeString)
 
@@ -711,20 +686,18 @@ Public Class DerivativeBuilder
 
     Private Function createDerivativeCytobandsArray(ByVal myList As ArrayList, ByVal derivative As ArrayList) As ArrayList
 
-        Dim currentChr As String
         Dim derMainChr As String
         Dim beginIndex As Integer
         Dim endBand1 As String
         Dim derMainBandId As String
         Dim newArray As ArrayList = New ArrayList()
 
-        Dim derP1 As New ArrayList
+        Dim derP1 As ArrayList
 
-        Dim derP2 As New ArrayList
+        Dim derP2 As ArrayList
 
-        Dim derP3 As New ArrayList
+        Dim derP3 As ArrayList
 
-        Dim derParent As String
         beginIndex = 0
         ' A derivative is three ArrayLists. derP1(1) is the derivative's name and derP1(2) the
         ' terminal band the first segment starts from. derP2(0) is the band where that first
@@ -733,7 +706,6 @@ Public Class DerivativeBuilder
         derP2 = derivative(1)
         derP3 = derivative(2)
 
-        derParent = derP1(1)
         ' One name is appended per derivative, in the same order as the returned band lists.
         ' Callers pair m_derivativeNames(j) with listOfDerivatives(j) on that basis.
         m_derivativeNames.Add(derP1(1))
@@ -769,18 +741,7 @@ Public Class DerivativeBuilder
             newArray = addP1P2Bands_Round1(myList, derMainChr, derMainBandId, beginIndex, "QP")
         End If
 
-        Dim j As Integer
-        Dim index As Integer = 0
-
         '(2) get bands from p2 array list
-        For j = 0 To derP2.Count - 1
-            index = j Mod 2
-            If index = 0 Then
-
-            ElseIf index = 1 Then
-            End If
-        Next
-
 
         newArray = addP2P3Bands_Round2(myList, derP2, derP3, newArray)
 
@@ -1159,8 +1120,6 @@ Public Class DerivativeBuilder
 
     Public Function makeDifference(ByVal myList As ArrayList, ByVal position As Integer) As Integer
         Dim difference As Integer = 0
-        Dim midpoint As Integer = 0
-        Dim scaling As Integer = 0
 
         Dim start As Integer = myList.Item(position).getStartPos()
         Dim fin As Integer = myList.Item(position).getEndPos()
@@ -1268,8 +1227,6 @@ Public Class DerivativeBuilder
         Dim difference As Integer = 0
         Dim bandColor As Brush = Brushes.Black
         Dim colorStain As String = ""
-        Dim bandRectangle As New Rectangle(xpos, ypos, 5, 10)
-        Dim bandGradient As New Drawing2D.LinearGradientBrush(bandRectangle, Color.White, Color.Gray, 45.0F)
         Dim rectangle_acen As New Rectangle(xpos, ypos, 4, 4)
         Dim linearGradientBrush_acen As New Drawing2D.LinearGradientBrush(rectangle_acen, Color.White, Color.Red, 45.0F)
         ' Draws from top to bottom in one pass. Index 0 gets the rounded top and the last index
@@ -1366,7 +1323,6 @@ Public Class DerivativeBuilder
             ' height.
             begin_ypos = ypos + difference
         Next
-        bandGradient.Dispose()
         linearGradientBrush_acen.Dispose()
         Return begin_ypos
 

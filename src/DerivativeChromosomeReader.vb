@@ -52,7 +52,6 @@ Public Class DerivativeChromosomeReader
     'Derivative parser
     'Derivatives.txt = derivatives.txt file
     Public Sub gatherDerivatives_FILEIO(filename As String)
-        Dim path As String = "derivatives.txt"
 
         Using reader As New System.IO.StreamReader(filename)
             Dim rowSplit() As Char = New Char() {","c}
@@ -216,7 +215,6 @@ Public Class DerivativeChromosomeReader
         Dim piece3 As String = ""
 
         Dim baseArray(0) As String
-        Dim endSplit() As Char
 
         'ROUND2 TEMPS
         Dim strand2Hash As ArrayList
@@ -236,7 +234,6 @@ Public Class DerivativeChromosomeReader
         Dim cPiece3 As String
 
         cmpBaseMarkers = New Char() {"]"c, " "c}
-        endSplit = New Char() {"-"c}
         strand1Hash = New ArrayList
         strand2 = New ArrayList
         strand2Hash = New ArrayList

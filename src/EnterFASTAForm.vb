@@ -8,7 +8,6 @@ Public Class EnterFASTAForm
 
         Dim appPath As String = Application.StartupPath.ToString
 
-        Dim my_filename As String = "\VISUALBASIC_FASTA01.txt"
 
         Dim my_fileDirectory As String = Application.StartupPath.ToString & "\VISUALBASIC_FASTA01.txt"
 
