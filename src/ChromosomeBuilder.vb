@@ -335,8 +335,8 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     start = makeDifference(myList, j)
                     ypos = ypos - start
 
-                    m_chrColorArray = m_ChrColors.generateColorsAry(CStr(myList(j).getName))
-                    chr_color = CStr(myList(j).getColor)
+                    m_chrColorArray = m_ChrColors.generateColorsAry(myList(j).getName)
+                    chr_color = myList(j).getColor
                     chr_colorBrush = getChrColorByStain(chr_color, m_chrColorArray)
 
                     If (myList(j).getColor).Equals("gvar") Then
@@ -430,8 +430,8 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     start = makeDifference(myList, i)
                 End If
 
-                m_chrColorArray = m_ChrColors.generateColorsAry(CStr(myList(i).getName))
-                chr_color = CStr(myList(i).getColor)
+                m_chrColorArray = m_ChrColors.generateColorsAry(myList(i).getName)
+                chr_color = myList(i).getColor
 
 
 

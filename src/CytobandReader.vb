@@ -55,13 +55,13 @@ Public Class CytobandReader
         For i As Integer = 0 To m_CytobandsArray.Count - 1
             ' ArrayList items are Object, so these member calls are late-bound and resolved at
             ' run time.
-            name1 = CType(m_CytobandsArray(i).getName, String)
-            StartPos1 = CType(m_CytobandsArray(i).getStartPos, Integer)
-            id1 = CType(m_CytobandsArray(i).getIdentity, String)
+            name1 = m_CytobandsArray(i).getName
+            StartPos1 = m_CytobandsArray(i).getStartPos
+            id1 = m_CytobandsArray(i).getIdentity
             For j As Integer = i To m_CytobandsArray.Count - 1
-                name2 = CType(m_CytobandsArray(j).getName, String)
-                StartPos2 = CType(m_CytobandsArray(j).getStartPos, Integer)
-                id2 = CType(m_CytobandsArray(j).getIdentity, String)
+                name2 = m_CytobandsArray(j).getName
+                StartPos2 = m_CytobandsArray(j).getStartPos
+                id2 = m_CytobandsArray(j).getIdentity
 
                 If name1 = name2 Then
                     If StartPos1 < StartPos2 And StartPos1 <> StartPos2 Then
@@ -94,14 +94,14 @@ Public Class CytobandReader
         Dim temp As Cytoband
 
         For i As Integer = 0 To m_CytobandsArray.Count - 1
-            name1 = CType(m_CytobandsArray(i).getName, String)
+            name1 = m_CytobandsArray(i).getName
             ' The ordering key is start plus end, e.g. start 100, end 300 gives 400.
-            StartPos1 = CType(m_CytobandsArray(i).getStartPos + m_CytobandsArray(i).getEndPos, Integer)
-            id1 = CType(m_CytobandsArray(i).getIdentity, String)
+            StartPos1 = m_CytobandsArray(i).getStartPos + m_CytobandsArray(i).getEndPos
+            id1 = m_CytobandsArray(i).getIdentity
             For j As Integer = i To m_CytobandsArray.Count - 1
-                name2 = CType(m_CytobandsArray(j).getName, String)
-                StartPos2 = CType(m_CytobandsArray(j).getStartPos + m_CytobandsArray(j).getEndPos, Integer)
-                id2 = CType(m_CytobandsArray(j).getIdentity, String)
+                name2 = m_CytobandsArray(j).getName
+                StartPos2 = m_CytobandsArray(j).getStartPos + m_CytobandsArray(j).getEndPos
+                id2 = m_CytobandsArray(j).getIdentity
                 If name1.Equals(name2) Then
                     If StartPos1 > StartPos2 And Convert.ToDouble(id1.Substring(1)) > Convert.ToDouble(id2.Substring(1)) Then
 

@@ -48,7 +48,7 @@ Public Class DerivativeBuilder
     ''' </summary>
     Public Sub New(ByRef graphics As Graphics, ByVal xpos As Integer, ByVal ypos As Integer, ByVal fixedDifference As Integer, ByVal scale As Integer)
 
-        graphics = System.Drawing.Graphics.FromImage(TryCast(m_bitmap, Image))
+        graphics = System.Drawing.Graphics.FromImage(m_bitmap)
         m_g = graphics
         Me.m_xpos = xpos
         Me.m_ypos = ypos
@@ -653,7 +653,7 @@ Public Class DerivativeBuilder
 
         Dim i As Integer = 0
         While i <= m_derivatives.Count - 1
-            derivative = CType(m_derivatives.Item(i), ArrayList)
+            derivative = m_derivatives.Item(i)
             listOfDerivCytobands = Me.createDerivativeCytobandsArray(mylist, derivative)
             listOfDerivatives.Add(listOfDerivCytobands)
             i = i + 1
@@ -674,7 +674,7 @@ Public Class DerivativeBuilder
 
         Dim i As Integer = 0
         While i <= m_derivatives.Count - 1
-            derivative = CType(m_derivatives.Item(i), ArrayList)
+            derivative = m_derivatives.Item(i)
             listOfDerivCytobands = Me.createDerivativeCytobandsArray(mylist, derivative)
             listOfDerivatives.Add(listOfDerivCytobands)
             i = i + 1
@@ -902,9 +902,9 @@ Public Class DerivativeBuilder
         ' The chromosome name is whatever precedes the arm letter at index 1 or 2. "12q13" gives
         ' "12" and "Xp11" gives "X". The input needs at least three characters. Without an arm
         ' letter at either position, the whole string is returned.
-        If ((band.ToArray())(2).ToString().Contains("q")) Or ((band.ToArray())(2).ToString().Contains("p")) Then
+        If (band(2).ToString().Contains("q")) Or (band(2).ToString().Contains("p")) Then
             derName = band.Substring(0, 2)
-        ElseIf ((band.ToArray())(1).ToString().Contains("q")) Or ((band.ToArray())(1).ToString().Contains("p")) Then
+        ElseIf (band(1).ToString().Contains("q")) Or (band(1).ToString().Contains("p")) Then
             derName = band.Substring(0, 1)
         End If
         Return derName
@@ -915,9 +915,9 @@ Public Class DerivativeBuilder
         derId = " "
         ' Returns the arm letter and the rest: "12q13" gives "q13" and "9q34" gives "q34". Without
         ' an arm letter at index 1 or 2 the result is a single space.
-        If ((band1.ToArray())(2).ToString().Contains("q")) Or ((band1.ToArray())(2).ToString().Contains("p")) Then
+        If (band1(2).ToString().Contains("q")) Or (band1(2).ToString().Contains("p")) Then
             derId = band1.Substring(2)
-        ElseIf ((band1.ToArray())(1).ToString().Contains("q")) Or ((band1.ToArray())(1).ToString().Contains("p")) Then
+        ElseIf (band1(1).ToString().Contains("q")) Or (band1(1).ToString().Contains("p")) Then
             derId = band1.Substring(1)
         End If
         Return derId
@@ -992,12 +992,12 @@ Public Class DerivativeBuilder
 
             'assign derivative ArrayList to item
 
-            derivative = CType(m_derivatives.Item(j), ArrayList)
+            derivative = m_derivatives.Item(j)
 
             'assign p1, p2 and p3 Array list
-            p1 = CType(derivative.Item(0), ArrayList)
-            p2 = CType(derivative.Item(1), ArrayList)
-            p3 = CType(derivative.Item(2), ArrayList)
+            p1 = derivative.Item(0)
+            p2 = derivative.Item(1)
+            p3 = derivative.Item(2)
 
             'load p1
             For k = 1 To p1.Count - 1

@@ -98,10 +98,10 @@ Public Class DerivativeChromosomeReader
         'index purposes
         For i As Integer = 0 To m_AllDerivatives.Count - 1
             ' Each entry is a list of three ArrayLists, in the order round2Parse returns them.
-            temp_3Derivatives = CType(m_AllDerivatives(i), ArrayList)    'index view (Derivatives = List)
-            temp_1Derivatives = CType(temp_3Derivatives(0), ArrayList)
-            temp_2Derivatives = CType(temp_3Derivatives(1), ArrayList)
-            temp_4Derivatives = CType(temp_3Derivatives(2), ArrayList)
+            temp_3Derivatives = m_AllDerivatives(i)    'index view (Derivatives = List)
+            temp_1Derivatives = temp_3Derivatives(0)
+            temp_2Derivatives = temp_3Derivatives(1)
+            temp_4Derivatives = temp_3Derivatives(2)
             'PURELY FOR CONSOLE PRINT PURPOSES
             'CONSOLE PRINT
             'Loop through list
