@@ -249,8 +249,8 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
 
     Public Sub DrawCentromeres(ByVal myList As ArrayList, ByVal chr As String, ByVal xpos As Integer, ByVal ypos As Integer) Implements CytoBuilderInterface.DrawCentromeres
         Dim i As Integer
-        Dim centrometerRect As New Rectangle(xpos, ypos, 4, 4)
-        Dim centrometerBrush As New LinearGradientBrush(centrometerRect, White, Red, 45F)
+        Dim centromereRect As New Rectangle(xpos, ypos, 4, 4)
+        Dim centromereBrush As New LinearGradientBrush(centromereRect, White, Red, 45F)
 
         For i = 0 To myList.Count - 1
             ' trace the p and q arm centromeres
@@ -262,7 +262,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     Dim point2 As New Point(xpos + 16, ypos)
                     Dim point3 As New Point(xpos + 8, ypos + 4)
                     Dim curvePoints() As Point = New Point() {point1, point2, point3}
-                    m_g.FillPolygon(centrometerBrush, curvePoints)
+                    m_g.FillPolygon(centromereBrush, curvePoints)
 
                 ElseIf (myList(i).getIdentity.ToString.Contains("q")) Then
                     ' ypos is the parameter, so with several q-side acen records each upward
@@ -273,12 +273,12 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     Dim point2 As New Point(xpos + 16, ypos + 4)
                     Dim point3 As New Point(xpos, ypos + 4)
                     Dim curvePoints() As Point = New Point() {point1, point2, point3}
-                    m_g.FillPolygon(centrometerBrush, curvePoints)
+                    m_g.FillPolygon(centromereBrush, curvePoints)
 
                 End If
             End If
         Next i
-        centrometerBrush.Dispose()
+        centromereBrush.Dispose()
     End Sub
 
     Private Function getChrColorByStain(ByVal colorStain As String, ByVal chrColor() As Brush) As Brush Implements CytoBuilderInterface.getChrColorByStain
@@ -311,23 +311,23 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Dim chr_color As String
         Dim chr_colorBrush As Brush = Brushes.Black
 
-        Dim arrCount As Integer = 0
+        Dim firstIndex As Integer = 0
         ' The lowest p band ends one pixel above the given ypos.
         ypos = ypos - 1
 
 
-        ' Setting i to the last index ends the loop after this pass, so arrCount is the first
+        ' Setting i to the last index ends the loop after this pass, so firstIndex is the first
         ' record of chr, or 0 if none matches.
         For i = 0 To myList.Count - 1
             If (myList(i).getName.ToString.Equals(chr)) Then
-                arrCount = i
+                firstIndex = i
                 i = myList.Count - 1
             End If
         Next i
 
         ' Bands are walked from the end of the list backwards, each stacked above the previous
         ' one. This assumes a chromosome's records are contiguous and in ascending position. The
-        ' record at arrCount is drawn last, at the top, with a rounded end.
+        ' record at firstIndex is drawn last, at the top, with a rounded end.
         For j As Integer = myList.Count - 1 To 0 Step -1
             If myList(j).getIdentity.ToString.Contains("p") And Not (myList(j).getColor.ToString.Equals("acen")) Then
                 If (myList(j).getName.ToString.Equals(chr)) Then
@@ -351,7 +351,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     Else
                         If Not ((myList(j).getColor).Equals("gvar")) Or Not ((myList(j).getColor).Equals("stalk")) Then
                             ' spanning centromere
-                            If j = arrCount Then
+                            If j = firstIndex Then
                                 ypos = ypos + CInt(start / 2)
                                 m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, start + 1)
                                 m_g.FillRectangle(chr_colorBrush, xpos, ypos, 20, start)
@@ -374,15 +374,15 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
         Dim start As Integer = 0
         Dim chr_color As String
         Dim chr_colorBrush As Brush = Brushes.Black
-        Dim arms As Integer = 0
+        Dim qBandCount As Integer = 0
         Dim lastStart As Integer = 0
-        Dim arrCount As Integer = 0
+        Dim lastIndex As Integer = 0
 
-        ' Setting j to 0 ends the loop after this pass, so arrCount is the last record of chr, and
+        ' Setting j to 0 ends the loop after this pass, so lastIndex is the last record of chr, and
         ' that band gets the rounded bottom end.
         For j As Integer = myList.Count - 1 To 0 Step -1
             If (myList(j).getName.Equals(chr)) Then
-                arrCount = j
+                lastIndex = j
                 j = 0
             End If
         Next j
@@ -398,7 +398,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                 start = makeDifference(myList, i)
 
                 ' **** Accounts for variable region being placed on the start of the q-arm
-                If (arms.Equals(1)) Or (arms > 1) Then
+                If (qBandCount.Equals(1)) Or (qBandCount > 1) Then
                     start = makeDifference(myList, i - 1)
 
                     If (myList(i - 1).getColor).Equals("gvar") Then
@@ -438,7 +438,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                 chr_colorBrush = getChrColorByStain(chr_color, m_chrColorArray)
 
                 If (myList(i).getColor).Equals("gvar") Then
-                    If i = arrCount Then
+                    If i = lastIndex Then
                         ' With m_fixedDifference 9, this bottom gvar band is 6 high and the shifts
                         ' below net to zero: plus 6, minus 2, minus 6, plus 2. That leaves ypos at
                         ' the band's top.
@@ -461,7 +461,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     ' Every gvar band adds 3 pixels of extra space before the next band.
                     ypos = ypos + 3
                 Else
-                    If i = arrCount Then
+                    If i = lastIndex Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, start + 1)
                         m_g.FillRectangle(chr_colorBrush, xpos, ypos, 20, start)
                         ypos = ypos + CInt(start / 2)
@@ -474,7 +474,7 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
                     End If
                 End If
                 lastStart = ypos
-                arms += 1
+                qBandCount += 1
 
             End If
         Next i
@@ -499,13 +499,13 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
 
     Public Function getChrNames(ByVal myList As ArrayList) As ArrayList
         Dim tmpList As New ArrayList
-        Dim halfLoop As Boolean
-        Dim testLoop As Integer
-        Dim othertestLoop As Integer
+        Dim sorted As Boolean
+        Dim nextChrNumber As Integer
+        Dim chrNumber As Integer
         Dim strTmp As String = ""
-        halfLoop = False
-        othertestLoop = 0
-        testLoop = 0
+        sorted = False
+        chrNumber = 0
+        nextChrNumber = 0
 
         ' Keeps each chromosome name once, in first-seen order.
         For i As Integer = 0 To myList.Count - 1
@@ -514,21 +514,21 @@ Public Class ChromosomeBuilder : Implements CytoBuilderInterface
             End If
         Next i
 
-        While (halfLoop = False)
-            halfLoop = True
+        While (sorted = False)
+            sorted = True
             ' Only indices 0 to Count-3 are ever compared, so the last two names keep their
             ' first-seen places and a list of three or fewer names is left unsorted. Every
             ' compared name must be "chr" followed by an integer, or converting Substring(3) to
             ' Integer throws.
             For i As Integer = 0 To tmpList.Count - 4
-                othertestLoop = tmpList(i).ToString.Substring(3)
-                testLoop = tmpList(i + 1).ToString.Substring(3)
+                chrNumber = tmpList(i).ToString.Substring(3)
+                nextChrNumber = tmpList(i + 1).ToString.Substring(3)
                 ' The comparison is numeric, so "chr2" sorts before "chr10".
-                If (othertestLoop > testLoop) Then
+                If (chrNumber > nextChrNumber) Then
                     strTmp = tmpList(i)
                     tmpList(i) = tmpList(i + 1)
                     tmpList(i + 1) = strTmp
-                    halfLoop = False
+                    sorted = False
                 End If
             Next i
         End While

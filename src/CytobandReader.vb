@@ -12,7 +12,7 @@ Public Class CytobandReader
         Me.m_line = ""
     End Sub
 
-    Private Shared ReadOnly Property NewInstance() As CytobandReader
+    Private Shared ReadOnly Property Instance() As CytobandReader
         Get
             If m_instance Is Nothing Then
                 m_instance = New CytobandReader

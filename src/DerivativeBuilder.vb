@@ -137,23 +137,23 @@ Public Class DerivativeBuilder
         ' The first pass draws only the centromere triangles. ypos is reset so the p bands grow
         ' upward from the original top.
         ypos = temp_ypos
-        Dim i2 As Integer = index_acen
-        While i2 >= 0
+        Dim pIndex As Integer = index_acen
+        While pIndex >= 0
             'draw acen
-            If derivative(i2).getColor = "acen" Then
+            If derivative(pIndex).getColor = "acen" Then
 
             Else
                 'draw rest of chr
                 'begin code Update 1/13/2016
                 'generate chrs color for each chr!
-                m_chrColorArray = m_ChrColors.generateColorsAry(derivative(i2).getName)
-                colorStain = derivative(i2).getcolor
+                m_chrColorArray = m_ChrColors.generateColorsAry(derivative(pIndex).getName)
+                colorStain = derivative(pIndex).getcolor
                 bandColor = Me.getChrColorByStain(colorStain, m_chrColorArray)
                 'end code Update 1/13/2016
-                difference = Me.makeDifference(derivative, i2)
+                difference = Me.makeDifference(derivative, pIndex)
 
-                If (i2 > 0) And (i2 < (derivative.Count - 1)) Then
-                    If (derivative(i2).getIdentity = derivative(i2 + 1).getIdentity) Or (derivative(i2).getIdentity = derivative(i2 - 1).getIdentity) Then
+                If (pIndex > 0) And (pIndex < (derivative.Count - 1)) Then
+                    If (derivative(pIndex).getIdentity = derivative(pIndex + 1).getIdentity) Or (derivative(pIndex).getIdentity = derivative(pIndex - 1).getIdentity) Then
                         ' Two adjacent entries with the same identity each get half height, so
                         ' together they take about one band's height. Integer rounding is
                         ' half-to-even: 9 gives 4 and 7 gives 4.
@@ -161,9 +161,9 @@ Public Class DerivativeBuilder
                     End If
                 End If
 
-                If derivative(i2).getColor.Equals("gvar") = True And derivative(i2).getIdentity.ToString.Contains("q") = True Then
+                If derivative(pIndex).getColor.Equals("gvar") = True And derivative(pIndex).getIdentity.ToString.Contains("q") = True Then
                     difference = m_fixedDifference
-                    If derivative(i2).getName = "chr3" Or derivative(i2).getName = "chr16" Then
+                    If derivative(pIndex).getName = "chr3" Or derivative(pIndex).getName = "chr16" Then
                         difference = difference / 2
                     End If
                 End If
@@ -171,15 +171,15 @@ Public Class DerivativeBuilder
                 'adjust ypos                
                 ypos = ypos - difference
 
-                If derivative(i2).getColor = "gvar" Or derivative(i2).getColor = "stalk" Then
-                    If derivative(i2).getIdentity.ToString.Contains("p") And derivative(i2).getColor = "gvar" Then
+                If derivative(pIndex).getColor = "gvar" Or derivative(pIndex).getColor = "stalk" Then
+                    If derivative(pIndex).getIdentity.ToString.Contains("p") And derivative(pIndex).getColor = "gvar" Then
                         ypos = ypos + 1
                         m_g.FillEllipse(Brushes.Gray, xpos - 2, ypos - 2, 23, difference + 2)
                         m_g.FillEllipse(bandColor, xpos - 1, ypos - 1, 21, difference)
-                    ElseIf derivative(i2).getIdentity.ToString.Contains("p") And derivative(i2).getColor = "stalk" Then
+                    ElseIf derivative(pIndex).getIdentity.ToString.Contains("p") And derivative(pIndex).getColor = "stalk" Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1 + 3, ypos - 1, 15, difference + 1)
                         m_g.FillRectangle(bandColor, xpos + 3, ypos, 14, difference)
-                    ElseIf derivative(i2).getIdentity.ToString.Contains("q") And derivative(i2).getColor = "gvar" Then
+                    ElseIf derivative(pIndex).getIdentity.ToString.Contains("q") And derivative(pIndex).getColor = "gvar" Then
                         m_g.DrawRectangle(Pens.Black, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
                         ypos = ypos + 2
@@ -187,7 +187,7 @@ Public Class DerivativeBuilder
                 Else
                     ' Index 0 is the p terminal band. It gets a rectangle shifted half a band down
                     ' plus an ellipse, which rounds off the top end.
-                    If i2 = 0 Then
+                    If pIndex = 0 Then
                         ypos = ypos + (difference / 2)
                         m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
@@ -196,54 +196,54 @@ Public Class DerivativeBuilder
                         m_g.FillEllipse(Brushes.Gray, xpos - 2, ypos - 2, 23, difference + 2)
                         m_g.FillEllipse(bandColor, xpos - 1, ypos - 1, 21, difference + 2)
 
-                    ElseIf i2 > 0 And i2 <> derivative.Count - 1 Then
+                    ElseIf pIndex > 0 And pIndex <> derivative.Count - 1 Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
                     End If
                 End If
             End If
-            i2 = i2 - 1
+            pIndex = pIndex - 1
         End While
 
         ' The q side starts 10 px lower, leaving room for the centromere triangles drawn in the
         ' first pass.
         ypos = temp_ypos + 10
 
-        Dim i3 As Integer = index_acen + 1
-        While i3 <= derivative.Count - 1
+        Dim qIndex As Integer = index_acen + 1
+        While qIndex <= derivative.Count - 1
             'draw acen
-            If derivative(i3).getColor = "acen" Then
+            If derivative(qIndex).getColor = "acen" Then
             Else
                 'draw rest of chr
                 'begin code Update 1/13/2016
                 'generate chrs color for each chr!
-                m_chrColorArray = m_ChrColors.generateColorsAry(derivative(i3).getName)
-                colorStain = derivative(i3).getcolor
+                m_chrColorArray = m_ChrColors.generateColorsAry(derivative(qIndex).getName)
+                colorStain = derivative(qIndex).getcolor
                 bandColor = Me.getChrColorByStain(colorStain, m_chrColorArray)
                 'end code Update 1/13/2016
-                difference = makeDifference(derivative, i3)
+                difference = makeDifference(derivative, qIndex)
 
-                If (i3 > 0) And (i3 < (derivative.Count - 1)) Then
-                    If (derivative(i3).getIdentity = derivative(i3 + 1).getIdentity) Or (derivative(i3).getIdentity = derivative(i3 - 1).getIdentity) Then
+                If (qIndex > 0) And (qIndex < (derivative.Count - 1)) Then
+                    If (derivative(qIndex).getIdentity = derivative(qIndex + 1).getIdentity) Or (derivative(qIndex).getIdentity = derivative(qIndex - 1).getIdentity) Then
                         difference = difference / 2
                     End If
                 End If
-                If derivative(i3).getColor.Equals("gvar") = True And derivative(i3).getIdentity.ToString.Contains("q") = True Then
+                If derivative(qIndex).getColor.Equals("gvar") = True And derivative(qIndex).getIdentity.ToString.Contains("q") = True Then
                     difference = m_fixedDifference
-                    If derivative(i3).getName = "chr3" Or derivative(i3).getName = "chr16" Then
+                    If derivative(qIndex).getName = "chr3" Or derivative(qIndex).getName = "chr16" Then
                         difference = difference / 2
                     End If
                 End If
 
-                If derivative(i3).getColor = "gvar" Or derivative(i3).getColor = "stalk" Then
-                    If derivative(i3).getIdentity.ToString.Contains("p") And derivative(i3).getColor = "gvar" Then
+                If derivative(qIndex).getColor = "gvar" Or derivative(qIndex).getColor = "stalk" Then
+                    If derivative(qIndex).getIdentity.ToString.Contains("p") And derivative(qIndex).getColor = "gvar" Then
                         ypos = ypos + 1
                         m_g.FillEllipse(Brushes.Gray, xpos - 2, ypos - 2, 23, difference + 2)
                         m_g.FillEllipse(bandColor, xpos - 1, ypos - 1, 21, difference)
-                    ElseIf derivative(i3).getIdentity.ToString.Contains("p") And derivative(i3).getColor = "stalk" Then
+                    ElseIf derivative(qIndex).getIdentity.ToString.Contains("p") And derivative(qIndex).getColor = "stalk" Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1 + 3, ypos - 1, 15, difference + 1)
                         m_g.FillRectangle(bandColor, xpos + 3, ypos, 14, difference)
-                    ElseIf derivative(i3).getIdentity.ToString.Contains("q") And derivative(i3).getColor = "gvar" Then
+                    ElseIf derivative(qIndex).getIdentity.ToString.Contains("q") And derivative(qIndex).getColor = "gvar" Then
 
                         m_g.DrawRectangle(Pens.Black, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
@@ -253,7 +253,7 @@ Public Class DerivativeBuilder
                 Else
                     ' The last entry is the q terminal band. An ellipse half a band lower rounds
                     ' off the bottom end.
-                    If i3 = derivative.Count - 1 Then
+                    If qIndex = derivative.Count - 1 Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
 
@@ -263,14 +263,14 @@ Public Class DerivativeBuilder
                         m_g.FillEllipse(bandColor, xpos - 1, ypos - 3, 21, difference + 2)
 
                         ypos = ypos - (difference / 2)
-                    ElseIf (i3 > 0) And (i3 <> derivative.Count - 1) Then
+                    ElseIf (qIndex > 0) And (qIndex <> derivative.Count - 1) Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
                     End If
                 End If
                 ypos = ypos + difference
             End If
-            i3 = i3 + 1
+            qIndex = qIndex + 1
             begin_ypos = ypos
         End While
         ' begin_ypos holds the y after the last q band, so adding one more band height places the
@@ -285,12 +285,12 @@ Public Class DerivativeBuilder
         Dim rectangle_acen As New Rectangle(xpos, ypos, 4, 4)
         'draw centromere
         Dim linearGradientBrush_acen As New Drawing2D.LinearGradientBrush(rectangle_acen, Color.White, Color.Red, 45.0F)
-        Dim i5 As Integer = 0
-        While i5 <= myList.Count - 1
+        Dim i As Integer = 0
+        While i <= myList.Count - 1
             'draw acen 
-            If myList(i5).getColor.ToString.Equals("acen") And myList(i5).getName.ToString.Equals(chr) Then
+            If myList(i).getColor.ToString.Equals("acen") And myList(i).getName.ToString.Equals(chr) Then
 
-                If myList(i5).getIdentity.ToString.Contains("p") Then
+                If myList(i).getIdentity.ToString.Contains("p") Then
 
                     Dim p1 As New Point(xpos, ypos)
                     Dim p2 As New Point(xpos + 16, ypos)
@@ -298,7 +298,7 @@ Public Class DerivativeBuilder
                     Dim myPointArray() As Point = {p1, p2, p3}
                     m_g.FillPolygon(linearGradientBrush_acen, myPointArray)
 
-                ElseIf myList(i5).getIdentity.ToString.Contains("q") Then
+                ElseIf myList(i).getIdentity.ToString.Contains("q") Then
                     ' The q triangle points up and sits 5 px under the p triangle. ypos keeps this
                     ' offset for the rest of the loop, so a p acen must come before the q acen.
                     ypos = ypos + 5
@@ -313,7 +313,7 @@ Public Class DerivativeBuilder
 
 
             End If
-            i5 = i5 + 1
+            i = i + 1
 
         End While
         linearGradientBrush_acen.Dispose()
@@ -331,42 +331,42 @@ Public Class DerivativeBuilder
         ' triangle.
         ypos = ypos - 1
 
-        Dim cenTempIndex As Integer = 0
-        Dim i4 As Integer = 0
-        While i4 <= myList.Count - 1
-            ' Setting i4 to the last index ends the loop after the increment, so cenTempIndex is
+        Dim firstIndex As Integer = 0
+        Dim i As Integer = 0
+        While i <= myList.Count - 1
+            ' Setting i to the last index ends the loop after the increment, so firstIndex is
             ' the first entry of this chromosome, its p terminal band.
-            If myList(i4).getName.ToString.Equals(chr) Then
-                cenTempIndex = i4
-                i4 = myList.Count - 1 'stop loop
+            If myList(i).getName.ToString.Equals(chr) Then
+                firstIndex = i
+                i = myList.Count - 1 'stop loop
             End If
-            i4 = i4 + 1
+            i = i + 1
         End While
 
-        Dim i3 As Integer = myList.Count - 1
+        Dim j As Integer = myList.Count - 1
 
         ' Walks the list backward so the p bands are stacked upward from the centromere. This
         ' relies on the list ordering each chromosome from pter to qter.
-        While i3 >= 0
+        While j >= 0
             'draw P Arm
-            If myList(i3).getIdentity.ToString.Contains("p") = True And myList(i3).getColor.ToString.Equals("acen") = False Then
-                If myList(i3).getName.ToString.Equals(chr) = True Then
-                    difference = Me.makeDifference(myList, i3)
+            If myList(j).getIdentity.ToString.Contains("p") = True And myList(j).getColor.ToString.Equals("acen") = False Then
+                If myList(j).getName.ToString.Equals(chr) = True Then
+                    difference = Me.makeDifference(myList, j)
                     ypos = ypos - difference
 
-                    m_chrColorArray = m_ChrColors.generateColorsAry(myList(i3).getName)
-                    colorStain = myList(i3).getColor
+                    m_chrColorArray = m_ChrColors.generateColorsAry(myList(j).getName)
+                    colorStain = myList(j).getColor
                     bandColor = Me.getChrColorByStain(colorStain, m_chrColorArray)
 
-                    If myList(i3).getColor.Equals("gvar") Then
+                    If myList(j).getColor.Equals("gvar") Then
                         ypos = ypos + 1
                         m_g.FillEllipse(Brushes.Gray, xpos - 2, ypos - 2, 23, difference + 2)
                         m_g.FillEllipse(bandColor, xpos - 1, ypos - 1, 21, difference)
-                    ElseIf myList(i3).getColor.Equals("stalk") Then
+                    ElseIf myList(j).getColor.Equals("stalk") Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1 + 3, ypos - 1, 15, difference + 1)
                         m_g.FillRectangle(bandColor, xpos + 3, ypos, 14, difference)
-                    ElseIf myList(i3).getColor.Equals("gvar") = False Or myList(i3).getColor.Equals("stalk") = False Then
-                        If i3 = cenTempIndex Then
+                    ElseIf myList(j).getColor.Equals("gvar") = False Or myList(j).getColor.Equals("stalk") = False Then
+                        If j = firstIndex Then
                             ypos = ypos + (difference / 2)
                             m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, difference + 1)
                             m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
@@ -382,7 +382,7 @@ Public Class DerivativeBuilder
                     End If
                 End If
             End If
-            i3 = i3 - 1
+            j = j - 1
         End While
 
     End Sub
@@ -392,63 +392,63 @@ Public Class DerivativeBuilder
         Dim difference As Integer = 0
         Dim bandColor As Brush = Brushes.Black
         Dim colorStain As String
-        Dim cenIndex As Integer = 0
-        Dim countCen As Integer = 0
+        Dim lastIndex As Integer = 0
+        Dim qBandCount As Integer = 0
         Dim end_ypos As Integer = 0
 
-        Dim i2 As Integer = myList.Count - 1
+        Dim j As Integer = myList.Count - 1
 
-        While i2 >= 0
+        While j >= 0
             ' Scanning backward, the first match is the last entry of this chromosome in the list.
             ' That entry is its q terminal band and gets the rounded end.
-            If myList(i2).getName.Equals(chr) Then
-                cenIndex = i2
-                i2 = 0
+            If myList(j).getName.Equals(chr) Then
+                lastIndex = j
+                j = 0
             End If
-            i2 = i2 - 1
+            j = j - 1
         End While
-        Dim i3 As Integer = 0
+        Dim i As Integer = 0
 
-        While i3 <= myList.Count - 1
+        While i <= myList.Count - 1
             'draw Q arm
-            If myList(i3).getIdentity.ToString.Contains("q") = True And (myList(i3).getColor.ToString.Equals("acen") = True And myList(i3).getName.ToString.Equals(chr)) Then
+            If myList(i).getIdentity.ToString.Contains("q") = True And (myList(i).getColor.ToString.Equals("acen") = True And myList(i).getName.ToString.Equals(chr)) Then
                 ' The q-side acen entry adds a 10 px gap, so the first q band starts below the
                 ' centromere triangles.
                 ypos = ypos + 10
             End If
             'draw Q arm
-            If myList(i3).getIdentity.ToString.Contains("q") = True And myList(i3).getColor.ToString.Equals("acen") = False AndAlso myList(i3).getName.ToString.Equals(chr) Then
-                difference = makeDifference(myList, i3)
+            If myList(i).getIdentity.ToString.Contains("q") = True And myList(i).getColor.ToString.Equals("acen") = False AndAlso myList(i).getName.ToString.Equals(chr) Then
+                difference = makeDifference(myList, i)
                 ' Every q band after the first moves down by the previous entry's height minus 1,
-                ' so neighbouring bands overlap by one pixel. This assumes the entry at i3 - 1 is
+                ' so neighbouring bands overlap by one pixel. This assumes the entry at i - 1 is
                 ' the previous q band of the same chromosome. Example: after a 10 px band, the
                 ' next one starts 9 px lower.
-                If countCen.Equals(1) Or countCen > 1 Then
-                    difference = makeDifference(myList, i3 - 1)
-                    If myList(i3 - 1).getColor.Equals("gvar") Then
+                If qBandCount.Equals(1) Or qBandCount > 1 Then
+                    difference = makeDifference(myList, i - 1)
+                    If myList(i - 1).getColor.Equals("gvar") Then
                         difference = m_fixedDifference
-                        If myList(i3).getName = "chr3" Or myList(i3).getName = "chr16" Then
+                        If myList(i).getName = "chr3" Or myList(i).getName = "chr16" Then
                             difference = difference / 2
                         End If
                     End If
                     ypos = ypos + difference - 1
                 End If
-                If myList(i3).getColor.Equals("gvar") Then
+                If myList(i).getColor.Equals("gvar") Then
                     difference = m_fixedDifference
-                    If myList(i3).getName = "chr3" Or myList(i3).getName = "chr16" Then
+                    If myList(i).getName = "chr3" Or myList(i).getName = "chr16" Then
                         difference = difference / 2
                     End If
                 Else
-                    difference = Me.makeDifference(myList, i3)
+                    difference = Me.makeDifference(myList, i)
 
                 End If
 
-                m_chrColorArray = m_ChrColors.generateColorsAry(myList(i3).getName)
-                colorStain = myList(i3).getColor
+                m_chrColorArray = m_ChrColors.generateColorsAry(myList(i).getName)
+                colorStain = myList(i).getColor
                 bandColor = Me.getChrColorByStain(colorStain, m_chrColorArray)
 
-                If myList(i3).getColor.Equals("gvar") Then
-                    If i3 = cenIndex Then
+                If myList(i).getColor.Equals("gvar") Then
+                    If i = lastIndex Then
                         ' A terminal gvar band is cut to two thirds of its height and capped with
                         ' ellipses. ypos ends where it started. Example with difference 12: the
                         ' rectangle is 8 high, ypos goes +8, -3, -8, +3, a net change of 0 before
@@ -473,7 +473,7 @@ Public Class DerivativeBuilder
                     End If
                     ypos = ypos + 3
                 Else
-                    If i3 = cenIndex Then
+                    If i = lastIndex Then
                         m_g.DrawRectangle(Pens.Gray, xpos - 1, ypos - 1, 21, difference + 1)
                         m_g.FillRectangle(bandColor, xpos, ypos, 20, difference)
 
@@ -488,9 +488,9 @@ Public Class DerivativeBuilder
                     End If
                 End If
                 end_ypos = ypos
-                countCen = countCen + 1
+                qBandCount = qBandCount + 1
             End If
-            i3 = i3 + 1
+            i = i + 1
         End While
         ' The label goes one and a half band heights below the last drawn band. Example: end_ypos
         ' 400 with difference 8 gives 412.
@@ -714,15 +714,15 @@ Public Class DerivativeBuilder
         derMainBandId = getDerBandId(derP2(0))
         '(1) get starting index
 
-        Dim i1 As Integer = (myList.Count - 1)
+        Dim i As Integer = (myList.Count - 1)
         ' Scanning backward with no early exit, the lowest matching index wins. If the band is
         ' absent, beginIndex stays 0.
-        While i1 >= 0
-            If myList(i1).getName = "chr" + derMainChr And myList(i1).getIdentity = endBand1 Then
-                beginIndex = i1
+        While i >= 0
+            If myList(i).getName = "chr" + derMainChr And myList(i).getIdentity = endBand1 Then
+                beginIndex = i
             End If
 
-            i1 = i1 - 1
+            i = i - 1
         End While
 
         ' The arm letters of the start band and the end band decide the direction: QQ and QP walk
@@ -1069,10 +1069,10 @@ Public Class DerivativeBuilder
     Public Function getChrNames(ByVal myList As ArrayList) As ArrayList
         'Purpose: get chroms. for karyogram.
         Dim tempArray As New ArrayList
-        Dim check As Boolean = False
+        Dim sorted As Boolean = False
         Dim tempString As String = ""
-        Dim tempNum As Integer = 0
-        Dim tempNum2 As Integer = 0
+        Dim chrNumber As Integer = 0
+        Dim nextChrNumber As Integer = 0
 
         For i = 0 To myList.Count - 1
             ' Distinct names in first-seen order.
@@ -1081,20 +1081,20 @@ Public Class DerivativeBuilder
             End If
         Next
         'Sort Array
-        While check = False
-            check = True
+        While sorted = False
+            sorted = True
             ' The last two distinct names are never compared or moved: with 24 names, j stops at
             ' 20 and indices 22 and 23 stay put. Substring(3) is converted to Integer, so every
             ' other name must end in a number, or the conversion throws. Numeric comparison keeps
             ' chr10 after chr2. With fewer than four names nothing is sorted.
             For j = 0 To tempArray.Count - 4
-                tempNum = (tempArray.Item(j).ToString().Substring(3))
-                tempNum2 = (tempArray.Item(j + 1).ToString().Substring(3))
-                If (tempNum > tempNum2) Then
+                chrNumber = (tempArray.Item(j).ToString().Substring(3))
+                nextChrNumber = (tempArray.Item(j + 1).ToString().Substring(3))
+                If (chrNumber > nextChrNumber) Then
                     tempString = tempArray(j)
                     tempArray(j) = tempArray(j + 1)
                     tempArray(j + 1) = tempString
-                    check = False
+                    sorted = False
                 End If
             Next
         End While

@@ -89,35 +89,35 @@ Public Class DerivativeChromosomeReader
     End Sub
     'Derivative parser
 
-    Public Sub readDerArray(ByVal m_AllDerivatives As ArrayList)
+    Public Sub readDerArray(ByVal allDerivatives As ArrayList)
         'temp casting, so that console prints do not print the object path
-        Dim temp_3Derivatives As ArrayList  'mutable for printing
-        Dim temp_1Derivatives As ArrayList  'mutable for printing
-        Dim temp_2Derivatives As ArrayList  'mutable for printing
-        Dim temp_4Derivatives As ArrayList  'mutable for printing
+        Dim derivative As ArrayList  'mutable for printing
+        Dim part1 As ArrayList  'mutable for printing
+        Dim part2 As ArrayList  'mutable for printing
+        Dim part3 As ArrayList  'mutable for printing
         'index purposes
-        For i As Integer = 0 To m_AllDerivatives.Count - 1
+        For i As Integer = 0 To allDerivatives.Count - 1
             ' Each entry is a list of three ArrayLists, in the order round2Parse returns them.
-            temp_3Derivatives = m_AllDerivatives(i)    'index view (Derivatives = List)
-            temp_1Derivatives = temp_3Derivatives(0)
-            temp_2Derivatives = temp_3Derivatives(1)
-            temp_4Derivatives = temp_3Derivatives(2)
+            derivative = allDerivatives(i)    'index view (Derivatives = List)
+            part1 = derivative(0)
+            part2 = derivative(1)
+            part3 = derivative(2)
             'PURELY FOR CONSOLE PRINT PURPOSES
             'CONSOLE PRINT
             'Loop through list
-            For item1 As Integer = 0 To temp_1Derivatives.Count - 1
+            For item1 As Integer = 0 To part1.Count - 1
                 ' ReadLine pauses for Enter after every printed item.
-                Console.WriteLine("P1: " + temp_1Derivatives(item1))
+                Console.WriteLine("P1: " + part1(item1))
                 Console.ReadLine()
             Next
 
-            For item3 As Integer = 0 To temp_2Derivatives.Count - 1
-                Console.WriteLine("P2: " + temp_2Derivatives(item3))
+            For item2 As Integer = 0 To part2.Count - 1
+                Console.WriteLine("P2: " + part2(item2))
                 Console.ReadLine()
             Next
 
-            For item4 As Integer = 0 To temp_4Derivatives.Count - 1
-                Console.WriteLine("P3: " + temp_4Derivatives(item4))
+            For item3 As Integer = 0 To part3.Count - 1
+                Console.WriteLine("P3: " + part3(item3))
                 Console.ReadLine()
             Next
         Next
@@ -134,7 +134,7 @@ Public Class DerivativeChromosomeReader
     'returns derivatives split into the studied mutations to be parsed into the road components (roadmap, cmd1(),res() (renderType), clrcmds() (clr input with indexing))
     Private Function round1Parse(derChr As String) As ArrayList
         ' Splits at the first and last "->". For "A->B->C" the result is {"A", "->B", "C"}.
-        Dim m_roadmap As New ArrayList
+        Dim roadmap As New ArrayList
         Dim btwnPiece As String = "->"      'The beginning setup keyword for the derivative chromosome
         Dim mPiece1 As String               'The first piece of the derivative chromosome m_line
         Dim mPiece2 As String               'The mPiece2 of the derivative chromosome m_line
@@ -198,11 +198,11 @@ Public Class DerivativeChromosomeReader
             End If
         Next
 
-        m_roadmap.Add(mPiece1)
-        m_roadmap.Add(mPiece2)
-        m_roadmap.Add(mPiece3)
+        roadmap.Add(mPiece1)
+        roadmap.Add(mPiece2)
+        roadmap.Add(mPiece3)
 
-        Return m_roadmap
+        Return roadmap
     End Function
 
     'Returns input.add(ID, < strand1 components >)
@@ -223,7 +223,7 @@ Public Class DerivativeChromosomeReader
         Dim lCmpStrand As String
         Dim rCmpStrand As String
         Dim cmpStrand As String
-        Dim m_cmpStrand As String        'counts base compliments
+        Dim cmpBases As String        'counts base compliments
         Dim par As Boolean
         Dim colon As Boolean
         Dim cmpBaseMarkers() As Char     'the characters to ignore when parsing cmp bases
@@ -240,7 +240,7 @@ Public Class DerivativeChromosomeReader
         rCmpStrand = ""
         lCmpStrand = ""
         cmpStrand = ""
-        m_cmpStrand = ""
+        cmpBases = ""
         par = False
         colon = False
         mUID = ""
@@ -316,13 +316,13 @@ Public Class DerivativeChromosomeReader
                 If rCmpStrand <> "::" Or lCmpStrand <> ":" Then
                     ' A character is skipped only when it is ":" and the next one is also ":". A
                     ' single ":" is kept and then ends the run.
-                    m_cmpStrand = m_cmpStrand & sigProcess(t)
+                    cmpBases = cmpBases & sigProcess(t)
                 End If
                 'Output the base count
                 If rCmpStrand = "::" Or lCmpStrand = ":" Then
                     colon = False
-                    strand2Hash.Add(m_cmpStrand)
-                    m_cmpStrand = ""
+                    strand2Hash.Add(cmpBases)
+                    cmpBases = ""
                 End If
             End If
             '=================================END OF COMPLEMENT BASE PARSER MODULE===================================

@@ -12,7 +12,7 @@ Public Class DrawChromosomesForm
 
     Private m_bitmap As Bitmap
 
-    Private m_openfile As New SaveFileDialog()
+    Private m_saveFileDialog As New SaveFileDialog()
 
     Private m_derivativeBuilder As CytoBuilderInterface
     Private m_chromosomeBuilder As CytoBuilderInterface
@@ -243,7 +243,7 @@ Public Class DrawChromosomesForm
 
     End Sub
 
-    Private Sub DerTxt_BTN_Click(sender As Object, e As EventArgs) Handles NGNC_IOBTN.Click
+    Private Sub NGNC_IOBTN_Click(sender As Object, e As EventArgs) Handles NGNC_IOBTN.Click
         OpenFileDialogDerivatives.ShowDialog()
     End Sub
 
@@ -315,15 +315,15 @@ Public Class DrawChromosomesForm
         ' Before any drawing there is no image to save.
         If m_bitmap Is Nothing Then Exit Sub
         ' The name is cleared first so a cancelled dialog leaves "" and the save is skipped.
-        m_openfile.FileName = Nothing
-        m_openfile.Filter = "Bitmap file's |*.bmp"
+        m_saveFileDialog.FileName = Nothing
+        m_saveFileDialog.Filter = "Bitmap file's |*.bmp"
 
-        m_openfile.ShowDialog()
-        If m_openfile.FileName = "" Then
+        m_saveFileDialog.ShowDialog()
+        If m_saveFileDialog.FileName = "" Then
             Exit Sub
         End If
 
-        m_bitmap.Save(m_openfile.FileName, Imaging.ImageFormat.Bmp)
+        m_bitmap.Save(m_saveFileDialog.FileName, Imaging.ImageFormat.Bmp)
     End Sub
 
     Private Sub viewCytobandBTN_Click(sender As Object, e As EventArgs) Handles viewCytobandBTN.Click

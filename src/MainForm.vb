@@ -44,20 +44,20 @@ Public Class MainForm
     Dim MousePos As Point
     'drag menustrip'
   
-    Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub MainForm_MouseDown(sender As Object, e As MouseEventArgs)
         If e.Button = MouseButtons.Left Then
             IsDraggingForm = True
             MousePos = e.Location
         End If
     End Sub
 
-    Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub MainForm_MouseUp(sender As Object, e As MouseEventArgs)
         If e.Button = MouseButtons.Left Then
             IsDraggingForm = False
         End If
     End Sub
 
-    Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub MainForm_MouseMove(sender As Object, e As MouseEventArgs)
         If IsDraggingForm Then
             Dim p As Point
             p = Me.Location + New Size(e.Location.X - MousePos.X, e.Location.Y - MousePos.Y)
