@@ -592,7 +592,6 @@ Public Class DerivativeBuilder
         Dim end_ypos As Integer = 0
         Dim currentDer As String
 
-
         currentDer = ""
 
         Dim j As Integer = 0

@@ -52,7 +52,6 @@ Public Class DerivativeChromosomeReader
     'Derivative parser
     'Derivatives.txt = derivatives.txt file
     Public Sub gatherDerivatives_FILEIO(filename As String)
-
         Using reader As New System.IO.StreamReader(filename)
             Dim rowSplit() As Char = New Char() {","c}
             'CATCH - EMPTY FILE
